@@ -147,9 +147,10 @@ Partial Friend Class frmMain
             RxStr = "" 'Initializes RxStr to null
             loopcount = 0
             Do
-                ' ReadExisting returns whatever is buffered without waiting. The loop is therefore
-                ' bounded by poll count, not time, and its real duration depends on machine speed.
-                RxStr = RxStr & MSComm1.ReadExisting
+                ' ReadExisting is only called when bytes are buffered, as it waits out ReadTimeout
+                ' otherwise. The loop is therefore bounded by poll count, not time, and its real
+                ' duration depends on machine speed.
+                If MSComm1.BytesToRead Then RxStr = RxStr & MSComm1.ReadExisting
                 If loopcount > 40000 Then 'give up
                     txtError.Text = "Program Timeout - no response"
                     txtError.Visible = True
@@ -166,7 +167,7 @@ Partial Friend Class frmMain
             ' the reply counts, and the wait gives up after about 10000 polls.
             If ckPrompt.Checked Then
                 Do
-                    RxStr = RxStr & MSComm1.ReadExisting
+                    If MSComm1.BytesToRead Then RxStr = RxStr & MSComm1.ReadExisting
                     loopcount += 1
                 Loop Until (InStr(RxStr, ">") Or loopcount > 10000)
 
@@ -183,7 +184,7 @@ Partial Friend Class frmMain
 
             loopcount = 0
             Do 'read all remaining data out of buffer (only an issue for long messages
-                RxStr += MSComm1.ReadExisting()
+                If MSComm1.BytesToRead Then RxStr += MSComm1.ReadExisting()
                 loopcount += 1
             Loop Until (MSComm1.BytesToRead = 0 Or loopcount > 1000)
 
@@ -416,7 +417,7 @@ Partial Friend Class frmMain
                 ' The prompt wait here discards what it reads. It only delays the next send until
                 ' ">" arrives or 10000 polls pass.
                 Do
-                    txtstr = txtstr & MSComm1.ReadExisting
+                    If MSComm1.BytesToRead Then txtstr = txtstr & MSComm1.ReadExisting
                     loopcnt += 1
                 Loop Until (InStr(txtstr, ">") Or loopcnt > 10000)
 
@@ -536,8 +537,8 @@ Partial Friend Class frmMain
             MSComm1.DataBits = 8
             MSComm1.StopBits = StopBits.One
             MSComm1.Handshake = Handshake.None
-            ' ReadTimeout has no effect on ReadExisting, which never blocks. Write raises a
-            ' timeout if the 500 ms WriteTimeout expires.
+            ' ReadExisting is only called once BytesToRead shows data, so the 5 s ReadTimeout is
+            ' not waited out. Write raises a timeout if the 500 ms WriteTimeout expires.
             MSComm1.ReadTimeout = 5000
             MSComm1.WriteTimeout = 500
             ' With Handshake set to None, RTS and DTR are simply held asserted for as long as the
