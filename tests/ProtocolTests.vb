@@ -1,4 +1,3 @@
-Imports System.Threading
 Imports Xunit
 
 Public Class ProtocolTests
