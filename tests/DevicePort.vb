@@ -33,10 +33,10 @@ Public Class DevicePort
             Do
                 Dim count = reader.Read(buffer, 0, buffer.Length)
                 If count = 0 Then Exit Do
+                If Reply IsNot Nothing Then Send(Reply)
                 SyncLock arrived
                     arrived.Append(Latin1.GetString(buffer, 0, count))
                 End SyncLock
-                If Reply IsNot Nothing Then Send(Reply)
             Loop
         Catch ex As Exception When TypeOf ex Is IOException Or TypeOf ex Is ObjectDisposedException
         End Try

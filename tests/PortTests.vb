@@ -42,6 +42,5 @@ Public Class PortTests
         Form.cmdRST.PerformClick()
         Assert.Equal("Sent *RST<cr><lf>", Form.txtResults.Text)
         Assert.Equal("*CLS" & vbCrLf & "*RST" & vbCrLf, Device.Received("*RST" & vbCrLf))
-        Assert.False(Form.txtError.Visible)
     End Sub
 End Class

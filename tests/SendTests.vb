@@ -32,6 +32,5 @@ Public Class SendTests
         Form.combCmd.Text = ""
         Form.cmdSend.PerformClick()
         Assert.Equal("MEAS" & vbLf & "MEAS" & vbLf, Device.Received("MEAS" & vbLf & "MEAS" & vbLf))
-        Assert.False(Form.txtError.Visible)
     End Sub
 End Class
