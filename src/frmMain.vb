@@ -628,6 +628,7 @@ Partial Friend Class frmMain
     End Sub
     '*************************************************************************************
     Private Sub optProtNone_CheckedChanged(sender As System.Object, e As EventArgs) Handles optProtNone.CheckedChanged
+        If Not optProtNone.Checked Then Exit Sub
         AddrFlag = False
         PackFlag = False
         ' Plain and addressed modes wait for the ">" ready prompt. Packet mode turns this off,
@@ -638,6 +639,7 @@ Partial Friend Class frmMain
     End Sub
     '******************************************************************
     Private Sub optProtAddr_CheckedChanged(sender As System.Object, e As EventArgs) Handles optProtAddr.CheckedChanged
+        If Not optProtAddr.Checked Then Exit Sub
         AddrFlag = True
         PackFlag = False
         cmdSetDevAddr.Enabled = True
@@ -648,6 +650,7 @@ Partial Friend Class frmMain
     End Sub
     '************************************************************************
     Private Sub optProtPack_CheckedChanged(sender As System.Object, e As EventArgs) Handles optProtPack.CheckedChanged
+        If Not optProtPack.Checked Then Exit Sub
         AddrFlag = False
         PackFlag = True
         cmdSetDevAddr.Enabled = True
@@ -673,6 +676,7 @@ Partial Friend Class frmMain
     End Sub
     '********************************************************************
     Private Sub optTime1_CheckedChanged(sender As System.Object, e As EventArgs) Handles optTime1.CheckedChanged
+        If Not optTime1.Checked Then Exit Sub
         Timer1.Interval = 100
         optTime3.Checked = False
         optTime5.Checked = False
@@ -680,6 +684,7 @@ Partial Friend Class frmMain
     End Sub
     '********************************************************************
     Private Sub optTime3_CheckedChanged(sender As System.Object, e As EventArgs) Handles optTime3.CheckedChanged
+        If Not optTime3.Checked Then Exit Sub
         Timer1.Interval = 300
         optTime1.Checked = False
         optTime5.Checked = False
@@ -687,6 +692,7 @@ Partial Friend Class frmMain
     End Sub
     '*******************************************************************
     Private Sub optTime5_CheckedChanged(sender As System.Object, e As EventArgs) Handles optTime5.CheckedChanged
+        If Not optTime5.Checked Then Exit Sub
         Timer1.Interval = 500
         optTime1.Checked = False
         optTime3.Checked = False
@@ -694,6 +700,7 @@ Partial Friend Class frmMain
     End Sub
     '**********************************************************************
     Private Sub optTime1s_CheckedChanged(sender As System.Object, e As EventArgs) Handles optTime1s.CheckedChanged
+        If Not optTime1s.Checked Then Exit Sub
         Timer1.Interval = 1000
         optTime1.Checked = False
         optTime3.Checked = False

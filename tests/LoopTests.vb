@@ -51,9 +51,12 @@ Public Class LoopTests
 
     <Fact>
     Public Sub TimerIntervalChoicesSetTheTick()
-        For Each choice In {(Form.optTime1, 100), (Form.optTime3, 300), (Form.optTime1s, 1000), (Form.optTime5, 500)}
+        Dim choices = {(Form.optTime1, 100), (Form.optTime3, 300), (Form.optTime1s, 1000), (Form.optTime5, 500)}
+        For Each choice In choices
             choice.Item1.PerformClick()
             Assert.Equal(choice.Item2, Form.Timer1.Interval)
+            ' The clicked choice, and only it, shows as selected.
+            Assert.Equal({choice.Item1}, choices.Select(Function(c) c.Item1).Where(Function(b) b.Checked))
         Next
     End Sub
 End Class

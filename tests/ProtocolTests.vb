@@ -6,6 +6,8 @@ Public Class ProtocolTests
     <Fact>
     Public Sub AddressedModeFramesMessagesWithStxAndTheAddressCharacter()
         Form.optProtAddr.PerformClick()
+        ' Going from None to Addressed shows Addressed, and only it, as selected.
+        Assert.Equal({True, False, False}, {Form.optProtAddr.Checked, Form.optProtNone.Checked, Form.optProtPack.Checked})
         Form.txtDevAddr.Text = "12"
         Form.cmdSetDevAddr.PerformClick()
         Assert.Equal("Device address set to <", Form.txtResults.Text)
