@@ -225,7 +225,7 @@ Partial Friend Class frmMain
                             For j = 1 To etxPos Step 1
                                 cksum = cksum Xor Asc(Mid(RxStr, j, 1))
                             Next j
-                            If Asc(Mid(RxStr, etxPos + 1, 1)) = cksum Then
+                            If Len(RxStr) > etxPos AndAlso Asc(Mid(RxStr, etxPos + 1, 1)) = cksum Then
                                 txtResults.Text = txtResults.Text & "Cksum verified, Cksum = " & Str(cksum) & NL
                             Else
                                 txtResults.Text = txtResults.Text & "Cksum fails" & NL
@@ -236,9 +236,9 @@ Partial Friend Class frmMain
                             Beep()
                         End If
                         ' This drops the first two characters, the ACK/NAK and the one after it,
-                        ' then keeps everything up to the first ETX.
-                        RxStr = Strings.Right(RxStr, RxLng - 2)
-                        RxStr = Strings.Left(RxStr, InStr(RxStr, Chr(3)) - 1)
+                        ' then keeps everything up to the first ETX, if there is one.
+                        RxStr = Mid(RxStr, 3)
+                        If etxPos Then RxStr = Strings.Left(RxStr, InStr(RxStr, Chr(3)) - 1)
                         ' QueryFlg comes from the last send. A command containing "?" is labelled
                         ' as a response; anything else is labelled as the status register value.
                         If QueryFlg = True Then
@@ -254,7 +254,7 @@ Partial Friend Class frmMain
                             For j = 1 To etxPos Step 1
                                 cksum = cksum Xor Asc(Mid(RxStr, j, 1))
                             Next j
-                            If Asc(Mid(RxStr, etxPos + 1, 1)) = cksum Then
+                            If Len(RxStr) > etxPos AndAlso Asc(Mid(RxStr, etxPos + 1, 1)) = cksum Then
                                 txtResults.Text = txtResults.Text & "Cksum verified, Cksum = " & Str(cksum) & NL
                             Else
                                 txtResults.Text = txtResults.Text & "Cksum fails" & NL
@@ -264,8 +264,8 @@ Partial Friend Class frmMain
                             txtResults.Text = txtResults.Text & "ETX char missing" & NL
                             Beep()
                         End If
-                        RxStr = Strings.Right(RxStr, RxLng - 2)
-                        RxStr = Strings.Left(RxStr, InStr(RxStr, Chr(3)) - 1)
+                        RxStr = Mid(RxStr, 3)
+                        If etxPos Then RxStr = Strings.Left(RxStr, InStr(RxStr, Chr(3)) - 1)
 
                         RxStr = "ESR value= " & RxStr 'insert Header
                     Else
@@ -400,7 +400,7 @@ Partial Friend Class frmMain
             MSComm1.Write(OutStr)
             ' Queries get no "Sent" message, because their reply will fill the results box.
             QueryFlg = False
-            If InStr(OutStr, "?") <> 0 Then
+            If InStr(LastOutStr, "?") <> 0 Then
                 QueryFlg = True 'Set query flag
             Else
                 txtResults.Text = "Sent " & OutStrx
@@ -409,7 +409,7 @@ Partial Friend Class frmMain
             ' A read follows when Auto Query is on and the string holds "?", or when a read is
             ' forced. Packet mode always reads so the ACK/NAK frame is decoded. Otherwise the code
             ' only waits for the ready prompt.
-            If (ckAuto.Checked And Not (InStr(OutStr, "?") = 0)) Or ckRead.Checked Then
+            If (ckAuto.Checked And Not (InStr(LastOutStr, "?") = 0)) Or ckRead.Checked Then
                 cmdRead_Click(cmdRead, New System.EventArgs())
             ElseIf PackFlag Then
                 cmdRead_Click(cmdRead, New System.EventArgs())
@@ -523,8 +523,15 @@ Partial Friend Class frmMain
     Private Sub cmdBaud_Click(sender As System.Object, e As System.EventArgs) Handles cmdBaud.Click
         ' Setting BaudRate on an open port applies at once. Port initialization never overwrites
         ' the rate, so the chosen rate carries over when the port is reopened.
-        MSComm1.BaudRate = CInt(Baud_Combo.Text)
-        txtResults.Text = "Baud rate set to " & Baud_Combo.Text & " baud"
+        txtError.Visible = False
+        Try
+            MSComm1.BaudRate = CInt(Baud_Combo.Text)
+            txtResults.Text = "Baud rate set to " & Baud_Combo.Text & " baud"
+        Catch excpt As Exception
+            txtError.Text = "Baud rate error =" & excpt.Message
+            txtError.Visible = True
+            Beep()
+        End Try
     End Sub
     '*************************************************************************************************
     Private Sub cmdInitCP_Click(sender As System.Object, e As EventArgs) Handles cmdInitCP.Click
@@ -605,8 +612,8 @@ Partial Friend Class frmMain
     '*********************************************************************************
     Private Sub cmdCntlF_Click(sender As System.Object, e As EventArgs) Handles cmdCntlF.Click
         'send cntl-F, Checks if an address has been sent. If yes, adds address to message
-        If DevSet = True Then
-            MSComm1.Write(Chr(2) & Str(Dev) & Chr(6))
+        If DevSet Then
+            MSComm1.Write(Chr(2) & addr & Chr(6))
         Else
 
             ' Ctrl-F is sent as the single ACK character (6).
@@ -616,9 +623,9 @@ Partial Friend Class frmMain
     End Sub
     '************************************************************************************
     Private Sub cmdCntlE_Click(sender As System.Object, e As EventArgs) Handles cmdCntlE.Click
-        'send cntl-E Addr included if message mode is set to Addr, otherwise not.
-        If DevSet = True Then
-            MSComm1.Write(Chr(2) & Str(Dev) & Chr(5))
+        'send cntl-E Addr included once a device address has been set, otherwise not.
+        If DevSet Then
+            MSComm1.Write(Chr(2) & addr & Chr(5))
         Else
 
             ' Ctrl-E is sent as the single ENQ character (5).

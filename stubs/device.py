@@ -75,6 +75,8 @@ class Device:
             return None
         if buffer[0] in (ENQ, ACK):
             return buffer[0], None, buffer[1:]
+        if buffer[0] == STX and buffer[2:3] in (ENQ, ACK):
+            return buffer[:3], None, buffer[3:]
         end = min((i for i in (buffer.find("\r"), buffer.find("\n")) if i >= 0), default=-1)
         etx = buffer.find(ETX)
         if buffer[0] == STX and etx >= 0 and (end < 0 or etx < end):

@@ -21,6 +21,10 @@ Public Class PortTests
         Dim stty = Process.Start(New ProcessStartInfo("stty", "-F " & Device.PortPath & " speed") With {
             .RedirectStandardOutput = True, .UseShellExecute = False})
         Assert.Equal("19200", stty.StandardOutput.ReadToEnd().Trim())
+        Form.Baud_Combo.Text = ""
+        Form.cmdBaud.PerformClick()
+        Assert.StartsWith("Baud rate error", Form.txtError.Text)
+        Assert.Equal(19200, Form.MSComm1.BaudRate)
     End Sub
 
     <Fact>
@@ -31,6 +35,11 @@ Public Class PortTests
         Form.cmdCntlF.PerformClick()
         Assert.Equal("CNTL-F sent", Form.txtResults.Text)
         Assert.Equal(Chr(5) & Chr(6), Device.Received(Chr(6)))
+        ' Once an address is set, it goes out after STX ahead of the character.
+        Form.cmdSetDevAddr.PerformClick()
+        Form.cmdCntlE.PerformClick()
+        Form.cmdCntlF.PerformClick()
+        Assert.EndsWith(Chr(2) & "4" & Chr(5) & Chr(2) & "4" & Chr(6), Device.Received(Chr(2) & "4" & Chr(6)))
     End Sub
 
     <Fact>

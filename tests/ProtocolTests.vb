@@ -16,6 +16,11 @@ Public Class ProtocolTests
         Form.cmdSend.PerformClick()
         Assert.Equal("Sent <stx><*CLS<lf>", Form.txtResults.Text)
         Assert.Equal(Chr(2) & "<*CLS" & vbLf, Device.Received(vbLf))
+        ' Address 15 goes out as "?", which does not make a command a query.
+        Form.txtDevAddr.Text = "15"
+        Form.cmdSetDevAddr.PerformClick()
+        Form.cmdSend.PerformClick()
+        Assert.Equal("Sent <stx>?*CLS<lf>", Form.txtResults.Text)
     End Sub
 
     <Fact>

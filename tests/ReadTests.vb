@@ -35,4 +35,14 @@ Public Class ReadTests
         ReadAnswer("")
         Assert.Equal("Nothing in buffer", Form.txtResults.Text)
     End Sub
+
+    <Fact>
+    Public Sub PacketReadReportsAMissingEtxOrChecksum()
+        Form.optProtPack.PerformClick()
+        ReadAnswer(Chr(6) & "432")
+        Assert.Equal("ACK Packet received" & vbCrLf & "ETX char missing" & vbCrLf & "ESR value= 32", Form.txtResults.Text)
+        ' The checksum character that follows ETX has not arrived.
+        ReadAnswer(Chr(21) & "432" & Chr(3))
+        Assert.Equal("NAK packet received" & vbCrLf & "Cksum fails" & vbCrLf & "ESR value= 32", Form.txtResults.Text)
+    End Sub
 End Class
