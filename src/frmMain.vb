@@ -47,7 +47,7 @@ Partial Friend Class frmMain
             ' DateAndTime.Timer counts seconds since midnight. This loop spins on the UI thread,
             ' so no other form events run during the delay.
             Dim Endtime As Double
-            Endtime = Microsoft.VisualBasic.DateAndTime.Timer + delaytime
+            Endtime = (Microsoft.VisualBasic.DateAndTime.Timer + delaytime) Mod 86400
             Do
             Loop Until Microsoft.VisualBasic.DateAndTime.Timer >= Endtime
         Catch excpt As Exception
@@ -380,7 +380,7 @@ Partial Friend Class frmMain
 
             Else 'Packet Mode
                 OutStr = Chr(2) & addr & OutStr & Chr(3)
-                OutStrx = "<stx>" & addr & OutStr & "<etx>"
+                OutStrx = "<stx>" & addr & LastOutStr & "<etx>"
                 BufferLngth = Len(OutStr)
                 cksum = 0
                 ' The outgoing checksum is the XOR of every character from STX through ETX,
@@ -590,15 +590,15 @@ Partial Friend Class frmMain
 
         ' Val gives 0 for text that does not start with a number, so such input lands in the
         ' out-of-range branch. Only 1 to 30 is accepted.
-        Dev = CShort(Val(txtDevAddr.Text))
+        Dev = CShort(Min(Max(Val(txtDevAddr.Text), 0), 31))
 
         If (Dev > 0) And (Dev < 31) Then
             If Val(txtDevAddr.Text) > 9 Then
                 ' Addresses 10 to 30 go out as one character, value + 48, so 10 becomes ":" (58)
-                ' and 30 becomes "N" (78). Addresses 1 to 9 are sent as the typed digit.
+                ' and 30 becomes "N" (78). Addresses 1 to 9 are sent as their digit.
                 addr = Chr(CInt(Val(txtDevAddr.Text) + 48))
             Else
-                addr = txtDevAddr.Text
+                addr = CStr(Dev)
             End If
             DevSet = 1
             AddrSetFlg = True
