@@ -35,7 +35,7 @@ Partial Class frmMain
     Public WithEvents frmDevResp As System.Windows.Forms.GroupBox
     Public WithEvents cmdExit As System.Windows.Forms.Button
     Public WithEvents txtError As System.Windows.Forms.TextBox
-    Public WithEvents DorroTo As System.Windows.Forms.PictureBox
+    Public WithEvents picLogo As System.Windows.Forms.PictureBox
     Public WithEvents Label1 As System.Windows.Forms.Label
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.
@@ -63,7 +63,7 @@ Partial Class frmMain
         Me.txtResults = New System.Windows.Forms.TextBox()
         Me.cmdExit = New System.Windows.Forms.Button()
         Me.txtError = New System.Windows.Forms.TextBox()
-        Me.DorroTo = New System.Windows.Forms.PictureBox()
+        Me.picLogo = New System.Windows.Forms.PictureBox()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.frmInit = New System.Windows.Forms.GroupBox()
         Me.cmdBaud = New System.Windows.Forms.Button()
@@ -98,7 +98,7 @@ Partial Class frmMain
         Me.frmCmdLp.SuspendLayout()
         Me.frmDevCmd.SuspendLayout()
         Me.frmDevResp.SuspendLayout()
-        CType(Me.DorroTo, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.picLogo, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.frmInit.SuspendLayout()
         Me.frm4882.SuspendLayout()
         Me.frmDevAddr.SuspendLayout()
@@ -383,16 +383,16 @@ Partial Class frmMain
         Me.txtError.TabIndex = 8
         Me.txtError.Visible = False
         '
-        'DorroTo
+        'picLogo
         '
-        Me.DorroTo.Cursor = System.Windows.Forms.Cursors.Default
-        Me.DorroTo.Image = CType(resources.GetObject("DorroTo.Image"), System.Drawing.Image)
-        Me.DorroTo.Location = New System.Drawing.Point(508, 468)
-        Me.DorroTo.Name = "DorroTo"
-        Me.DorroTo.Size = New System.Drawing.Size(156, 51)
-        Me.DorroTo.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
-        Me.DorroTo.TabIndex = 36
-        Me.DorroTo.TabStop = False
+        Me.picLogo.Cursor = System.Windows.Forms.Cursors.Default
+        Me.picLogo.Image = CType(resources.GetObject("picLogo.Image"), System.Drawing.Image)
+        Me.picLogo.Location = New System.Drawing.Point(508, 468)
+        Me.picLogo.Name = "picLogo"
+        Me.picLogo.Size = New System.Drawing.Size(156, 51)
+        Me.picLogo.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        Me.picLogo.TabIndex = 36
+        Me.picLogo.TabStop = False
         '
         'Label1
         '
@@ -744,7 +744,7 @@ Partial Class frmMain
         Me.Controls.Add(Me.frmDevResp)
         Me.Controls.Add(Me.cmdExit)
         Me.Controls.Add(Me.txtError)
-        Me.Controls.Add(Me.DorroTo)
+        Me.Controls.Add(Me.picLogo)
         Me.Controls.Add(Me.Label1)
         Me.Cursor = System.Windows.Forms.Cursors.Default
         Me.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -759,7 +759,7 @@ Partial Class frmMain
         Me.frmDevCmd.PerformLayout()
         Me.frmDevResp.ResumeLayout(False)
         Me.frmDevResp.PerformLayout()
-        CType(Me.DorroTo, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.picLogo, System.ComponentModel.ISupportInitialize).EndInit()
         Me.frmInit.ResumeLayout(False)
         Me.frm4882.ResumeLayout(False)
         Me.frmDevAddr.ResumeLayout(False)
